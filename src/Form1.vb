@@ -34,9 +34,8 @@ Public Class Form1
             End If
         Next
 
-        ' Drawing on this Graphics is not kept, so any repaint of the box erases the chart until
-        ' the button is pressed again.
-        g = PictureBox1.CreateGraphics()
+        PictureBox1.Image = New Bitmap(PictureBox1.Width, PictureBox1.Height)
+        g = Graphics.FromImage(PictureBox1.Image)
 
         ' 表示を初期化
         g.Clear(PictureBox1.BackColor)
