@@ -34,8 +34,10 @@ Public Class Form1
             End If
         Next
 
+        PictureBox1.Image?.Dispose()
         PictureBox1.Image = New Bitmap(PictureBox1.Width, PictureBox1.Height)
         g = Graphics.FromImage(PictureBox1.Image)
+        Dim pen As New System.Drawing.Pen(System.Drawing.Color.Black, 2)
 
         ' 表示を初期化
         g.Clear(PictureBox1.BackColor)
@@ -46,8 +48,10 @@ Public Class Form1
             height = hist(i) * PictureBox1.Height / max
 
             ' ヒストグラムを描写
-            g.DrawLine(New System.Drawing.Pen(System.Drawing.Color.Black, 2), i, PictureBox1.Height, i, PictureBox1.Height - height)
+            g.DrawLine(pen, i, PictureBox1.Height, i, PictureBox1.Height - height)
         Next i
+        pen.Dispose()
+        g.Dispose()
 
     End Sub
 End Class
